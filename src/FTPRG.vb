@@ -35,7 +35,7 @@ Partial Public Class FTPRG
 
     Private Sub FTPRG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            Me.Left = RegHCU(Me.Name, Me.Left)
+            Me.Left = RegHCU.RegWindowLeft(Me.Name, Me.Left)
             Me.Top = RegHCU.RegWindowTop(Me.Name, Me.Top)
             Me.Text &= "   v1.05"
             ' Screens with a working area under 800 pixels get the shorter layout.
@@ -58,6 +58,22 @@ Partial Public Class FTPRG
             Init_Settings()
             Application.DoEvents()
             Me.Show()
+        Catch ex As System.Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Stops the loops, stores the window position and the work folder and closes the port.
+    ''' </summary>
+    Private Sub FTPRG_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        Try
+            EndFlag = True
+            RegHCU.set_RegSettings(Me.Name & "Left", "", CStr(Me.Left))
+            RegHCU.set_RegSettings(Me.Name & "Top", "", CStr(Me.Top))
+            RegHCU.set_RegPresetSettings("WorkFilePath", AppPath, WorkFilePath)
+            If SerialPort1.IsOpen Then
+                SerialPort1.Close()
+            End If
         Catch ex As System.Exception
         End Try
     End Sub
