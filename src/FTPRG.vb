@@ -205,7 +205,7 @@ Partial Public Class FTPRG
             If MyComFlow = "RTS/CTS" Then
                 SerialPort1.Handshake = IO.Ports.Handshake.RequestToSend
             End If
-            SerialPort1.ReceivedBytesThreshold = 1
+            ' ReceivedBytesThreshold keeps its default of 1: Mono's SerialPort throws on setting it.
             SerialPort1.DtrEnable = False
             ' The same system default encoding is used for the port and for the register
             ' files, so text passes between them unchanged.
@@ -226,13 +226,17 @@ Partial Public Class FTPRG
             ' StartMonitor is False after Init_Settings, so the first tick after any
             ' re-initialisation queries the device once with the new port settings. It also
             ' releases the keys that Init_Settings locked.
+            ' Mono fires no tick while a tick handler runs, so the query runs just after this
+            ' tick, where the ticks during its wait collect the reply.
             If Not StartMonitor Then
                 StartMonitor = True
                 InitFT = False
-                MonitorFT()
-                RowFT = 0
-                RowData = 0
-                Release_Keys()
+                BeginInvoke(New MethodInvoker(Sub()
+                                                  MonitorFT()
+                                                  RowFT = 0
+                                                  RowData = 0
+                                                  Release_Keys()
+                                              End Sub))
             End If
             If SerialPort1.IsOpen Then
                 Read_ComPort1()
