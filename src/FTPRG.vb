@@ -516,7 +516,7 @@ Partial Public Class FTPRG
                 Dim FilePath As String = OpenFileDialog1.FileName
                 ReadFileStreamToArray(FilePath)
                 ' Remember the folder of the chosen file so the next save proposes it.
-                Dim indexBSL As Integer = InStrRev(FilePath, "\")
+                Dim indexBSL As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
                 If indexBSL > 0 Then
                     WorkFilePath = LStr(FilePath, indexBSL - 1)
                 End If
@@ -768,7 +768,7 @@ Partial Public Class FTPRG
                     FileStreamWriter.WriteLine("Register " & Format(CInt(DataGridViewDataBuffer.Rows.Item(index).Cells(0).Value), "000") & ": " & DataGridViewDataBuffer.Rows.Item(index).Cells(1).Value.ToString)
                 Next
                 FileStreamWriter.Close()
-                Dim indexBSL As Integer = InStrRev(FilePath, "\")
+                Dim indexBSL As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
                 If indexBSL > 0 Then
                     WorkFilePath = LStr(FilePath, indexBSL - 1)
                 End If
