@@ -62,7 +62,8 @@ Module RegHCU
     ''' PresetKeys.
     ''' </summary>
     Public Sub New_Preset(ByVal Preset As String)
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(PresetsKey & "\" & Preset).Close()
+        ' The name is kept as a value too, since Mono's registry lowercases key names.
+        WriteValue(PresetsKey & "\" & Preset, "PresetName", Preset)
         MyPreset = Preset
         Read_PresetKeys()
     End Sub
@@ -78,7 +79,7 @@ Module RegHCU
             Array.Sort(Names)
             AnzPresets = Math.Min(Names.Length, MaxPresets)
             For k As Integer = 1 To AnzPresets
-                PresetKeys(k) = Names(k - 1)
+                PresetKeys(k) = ReadValue(PresetsKey & "\" & Names(k - 1), "PresetName", Names(k - 1))
             Next
         End Using
     End Sub
