@@ -15,7 +15,9 @@ Public Module Harness
         If Fresh Then
             Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\FTPRG", False)
         End If
+        ' A new start of the program begins with these flags cleared.
         Global.FTPRG.Definitionen.EndFlag = False
+        Global.FTPRG.Definitionen.InitSettings = False
         Dim App As New Global.FTPRG.My.MyApplication()
         Dim Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         App.GetType().GetMethod("OnCreateMainForm", Hidden).Invoke(App, Nothing)
@@ -25,9 +27,28 @@ Public Module Harness
         Return Main
     End Function
 
+    ''' <summary>
+    ''' Closes the main window, then, as the program's end does, disposes the other windows.
+    ''' </summary>
     Public Sub StopProgram(ByVal Main As Form)
         Main.Close()
+        For Each Other As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Other.Dispose()
+        Next
         Pump(50)
+    End Sub
+
+    ''' <summary>
+    ''' Runs Job on a started program and closes it after, all on the calling thread, which owns
+    ''' the default instance and the window's events.
+    ''' </summary>
+    Public Sub WithProgram(ByVal Job As Action(Of Global.FTPRG.FTPRG), Optional ByVal Fresh As Boolean = True)
+        Dim Main As Global.FTPRG.FTPRG = StartProgram(Fresh)
+        Try
+            Job(Main)
+        Finally
+            StopProgram(Main)
+        End Try
     End Sub
 
     ''' <summary>
@@ -48,32 +69,41 @@ Public Module Harness
     End Function
 
     ''' <summary>
-    ''' Answers the next modal dialog as a user would: a file dialog gets FileName typed and its
-    ''' Open or Save button clicked, a message box gets Result. Returns the list that then holds
-    ''' the text of each dialog answered.
+    ''' Answers the next modal dialog as a user would: a file dialog gets FileName typed, if one is
+    ''' given, and its Open or Save button clicked, a message box gets Result; after 3 seconds it waits no
+    ''' more. Returns the list that then holds the texts of the dialog answered.
     ''' </summary>
     Public Function AnswerDialogs(ByVal Result As DialogResult, Optional ByVal FileName As String = Nothing) As List(Of String)
         Dim Answered As New List(Of String)
         Dim Clock As New Timer()
         Clock.Interval = 100
+        Dim Deadline As Stopwatch = Stopwatch.StartNew()
         AddHandler Clock.Tick,
             Sub()
-                For Each Dialog As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                    If Not Dialog.Modal Then Continue For
-                    Clock.Stop()
-                    Answered.Add(Dialog.Text & "|" & String.Join("|", AllControls(Dialog).Select(Function(c) c.Text)))
-                    Dim Box As ComboBox = AllControls(Dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) And c.DropDownStyle = ComboBoxStyle.DropDown)
-                    If Box IsNot Nothing And FileName IsNot Nothing Then
-                        Box.Text = FileName
-                        AllControls(Dialog).OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
-                    Else
-                        Dialog.DialogResult = Result
-                    End If
+                Dim Dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                If Dialog Is Nothing Then
+                    If Deadline.ElapsedMilliseconds > 3000 Then Clock.Stop()
                     Return
-                Next
+                End If
+                Clock.Stop()
+                Answered.Add(Dialog.Text & "|" & String.Join("|", AllControls(Dialog).Select(Function(c) c.Text)))
+                Dim Box As ComboBox = AllControls(Dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) And c.DropDownStyle = ComboBoxStyle.DropDown)
+                If Box IsNot Nothing Then
+                    If FileName IsNot Nothing Then Box.Text = FileName
+                    AllControls(Dialog).OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                Else
+                    Dialog.DialogResult = Result
+                End If
             End Sub
         Clock.Start()
         Return Answered
+    End Function
+
+    ''' <summary>
+    ''' A grid's rows as "register=value".
+    ''' </summary>
+    Public Function Rows(ByVal Grid As DataGridView) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value.ToString & "=" & r.Cells(1).Value.ToString).ToArray()
     End Function
 
     Public Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
