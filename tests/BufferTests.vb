@@ -27,8 +27,9 @@ Public Class BufferTests
 
     <Fact>
     Public Sub LoadFillsTheDataBufferAndHeadersAndSkipsOtherLines()
+        ' The single Software line of older products, with version and date, is no header line.
         WithProgram(Sub(Main)
-                        LoadFile(Main, WriteFile("regs.txt", "Software: Test", "Version : v2.01", "SW-Datum: 01.02.2026", "some note", "Register 001: 00FF", "Register 002: 12345678", "Register 010: 1"))
+                        LoadFile(Main, WriteFile("regs.txt", "Software: Test", "Version : v2.01", "SW-Datum: 01.02.2026", "some note", "Software:  FT636  v1.05  12.03.2005", "Register 001: 00FF", "Register 002: 12345678", "Register 010: 1"))
                         Assert.Equal({"001=00FF", "002=12345678", "010=1"}, Rows(Main.DataGridViewDataBuffer))
                         Assert.Equal({"Software: Test", "Version : v2.01", "SW-Datum: 01.02.2026"}, Labels(Main.lbSoftwareData, Main.lbVersionData, Main.lbSWDatumData))
                     End Sub)

@@ -76,7 +76,7 @@ Public Class SerialTests
             WithProgram(Sub(Main)
                             Read(Main, "000", "003")
                             For Each Row As DataGridViewRow In Main.DataGridViewFTBuffer.Rows
-                                Row.Cells(1).Value = "ABCD000" & Row.Index
+                                Row.Cells(1).Value = If(Row.Index = 3, "ABCDE", "ABCD000" & Row.Index)
                             Next
                             Global.FTPRG.Definitionen.MyLockReg1 = "002"
                             Main.cbWriteStart.Text = "001"
@@ -84,7 +84,7 @@ Public Class SerialTests
                             Main.btWriteRegister.PerformClick()
                             Global.FTPRG.Definitionen.MyLockReg1 = ""
                             Read(Main, "000", "003")
-                            Assert.Equal({"000=00000000", "001=ABCD0001", "002=00002002", "003=ABCD0003"}, Rows(Main.DataGridViewFTBuffer))
+                            Assert.Equal({"000=00000000", "001=ABCD0001", "002=00002002", "003=ABCDE"}, Rows(Main.DataGridViewFTBuffer))
                         End Sub)
         End Using
     End Sub
