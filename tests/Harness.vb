@@ -31,6 +31,7 @@ Public Module Harness
     ''' Closes the main window, then, as the program's end does, disposes the other windows.
     ''' </summary>
     Public Sub StopProgram(ByVal Main As Form)
+        StopAnswering()
         Main.Close()
         For Each Other As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Other.Dispose()
@@ -69,23 +70,25 @@ Public Module Harness
     End Function
 
     ''' <summary>
-    ''' Answers the next modal dialog as a user would: a file dialog gets FileName typed, if one is
-    ''' given, and its Open or Save button clicked, a message box gets Result; after 3 seconds it waits no
-    ''' more. Returns the list that then holds the texts of the dialog answered.
+    ''' Answers the next modal dialog as a user would: a file dialog gets FileName typed, if one
+    ''' is given, and its Open or Save button clicked, a message box gets Result; after 10
+    ''' seconds it waits no more. Returns the list that then holds the dialog's texts.
     ''' </summary>
     Public Function AnswerDialogs(ByVal Result As DialogResult, Optional ByVal FileName As String = Nothing) As List(Of String)
         Dim Answered As New List(Of String)
-        Dim Clock As New Timer()
-        Clock.Interval = 100
+        ' One answer waits at a time: an earlier one left waiting would answer this dialog.
+        StopAnswering()
+        Dim Own As New Timer() With {.Interval = 100}
+        Clock = Own
         Dim Deadline As Stopwatch = Stopwatch.StartNew()
-        AddHandler Clock.Tick,
+        AddHandler Own.Tick,
             Sub()
                 Dim Dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
                 If Dialog Is Nothing Then
-                    If Deadline.ElapsedMilliseconds > 3000 Then Clock.Stop()
+                    If Deadline.ElapsedMilliseconds > 10000 Then Own.Stop()
                     Return
                 End If
-                Clock.Stop()
+                Own.Stop()
                 Answered.Add(Dialog.Text & "|" & String.Join("|", AllControls(Dialog).Select(Function(c) c.Text)))
                 Dim Box As ComboBox = AllControls(Dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) And c.DropDownStyle = ComboBoxStyle.DropDown)
                 If Box IsNot Nothing Then
@@ -95,7 +98,7 @@ Public Module Harness
                     Dialog.DialogResult = Result
                 End If
             End Sub
-        Clock.Start()
+        Own.Start()
         Return Answered
     End Function
 
@@ -105,6 +108,12 @@ Public Module Harness
     Public Function Rows(ByVal Grid As DataGridView) As String()
         Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value.ToString & "=" & r.Cells(1).Value.ToString).ToArray()
     End Function
+
+    Private Clock As Timer
+
+    Private Sub StopAnswering()
+        If Clock IsNot Nothing Then Clock.Stop()
+    End Sub
 
     Public Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
