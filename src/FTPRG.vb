@@ -732,6 +732,9 @@ Partial Public Class FTPRG
                 DataGridViewDataBuffer.Rows.Item(index).Cells(1).Style.BackColor = Color.FromKnownColor(KnownColor.HighlightText)
             Next
             DataGridViewDataBuffer.ResumeLayout()
+            ' Mono repaints no grid when a cell's or header's colour changes, so both are redrawn here.
+            DataGridViewFTBuffer.Invalidate()
+            DataGridViewDataBuffer.Invalidate()
         Catch ex As System.Exception
         End Try
     End Sub
