@@ -466,7 +466,7 @@ Partial Public Class FTPRG
             RxDataString &= vbCrLf
             ReadData = False
             DataGridViewFTBuffer.SuspendLayout()
-            DataGridViewFTBuffer.RowCount = 999
+            DataGridViewFTBuffer.RowCount = 1000
             RowFT = 0
             indexCR = InStr(RxDataString, vbCrLf)
             While indexCR > 0 And EndFlag = False

@@ -71,6 +71,18 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub LoadReadsTheFullDefaultRange()
+        Using StartDevice()
+            WithProgram(Sub(Main)
+                            Global.FTPRG.Definitionen.Delay_ReadRegister = 25
+                            Read(Main, "000", "999")
+                            Assert.Equal(1000, Main.DataGridViewFTBuffer.RowCount)
+                            Assert.Equal("999=003E73E7", Rows(Main.DataGridViewFTBuffer).Last())
+                        End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WriteSendsTheRowsOfTheWriteRangeSkippingLockedRegisters()
         Using StartDevice()
             WithProgram(Sub(Main)
