@@ -309,6 +309,7 @@ Partial Public Class FTPRG
             Release_Keys()
             tbTxData.Focus()
         Catch ex As System.Exception
+            Release_Keys()
         End Try
     End Sub
 

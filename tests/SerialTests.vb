@@ -36,6 +36,19 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub SendThatFailsReleasesTheKeys()
+        Dim Device As IDisposable = StartDevice()
+        WithProgram(Sub(Main)
+                        ' The device's line goes away while the port stays open, so the write fails.
+                        Device.Dispose()
+                        Main.tbTxData.Text = "R005"
+                        Main.btTxData.PerformClick()
+                        Assert.Equal("R005", Main.tbTxData.Text)
+                        Assert.True(Main.btMonitor.Enabled)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SendKeepsTheTextWhenThePortIsNotOpen()
         WithProgram(Sub(Main)
                         Assert.False(Global.FTPRG.Definitionen.ComPortSettings)
