@@ -222,7 +222,7 @@ Partial Class FTPRG
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "*.txt"
+        Me.OpenFileDialog1.DefaultExt = "txt"
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         '
         'cbWriteEnd
@@ -417,7 +417,7 @@ Partial Class FTPRG
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.DefaultExt = "*.txt"
+        Me.SaveFileDialog1.DefaultExt = "txt"
         '
         'pbElridor
         '
