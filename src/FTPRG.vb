@@ -143,6 +143,7 @@ Partial Public Class FTPRG
             ' Scale factor against 96 DPI. At 120 DPI it is 0.8, so a 10 pt font is set as 8
             ' pt.
             DPI = 96 / g.DpiX
+            g.Dispose()
             DataGridViewFTBuffer.RowsDefaultCellStyle.Font = New Font("Lucida Console", 10 * DPI, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
             DataGridViewDataBuffer.RowsDefaultCellStyle.Font = New Font("Lucida Console", 10 * DPI, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
             Label1.Font = New Font("Microsoft Sans Serif", 18 * DPI, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))

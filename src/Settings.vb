@@ -158,6 +158,7 @@ Public Class Settings
     Private Sub Init_Fonts()
         Dim g As System.Drawing.Graphics = Me.CreateGraphics
         DPI = (96 / g.DpiX)
+        g.Dispose()
 
         btSaveSettings.Font = New Drawing.Font("Microsoft Sans Serif", 8.25 * DPI, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CType(0, Byte))
 
