@@ -538,7 +538,7 @@ Partial Public Class FTPRG
             lbVersionData.Text = "Version"
             lbSWDatumData.Text = "SW-Datum"
             DataGridViewDataBuffer.SuspendLayout()
-            DataGridViewDataBuffer.RowCount = 999
+            DataGridViewDataBuffer.RowCount = 1000
             RowData = 0
             ReadText = FileStreamReader.ReadLine
             Do
