@@ -530,8 +530,9 @@ Partial Public Class FTPRG
     End Sub
 
     Private Sub ReadFileStreamToArray(ByVal FileName As String)
+        Dim FileStreamReader As IO.StreamReader = Nothing
         Try
-            Dim FileStreamReader As New IO.StreamReader(FileName, System.Text.Encoding.Default, False)
+            FileStreamReader = New IO.StreamReader(FileName, System.Text.Encoding.Default, False)
             Dim ReadText As String
             Dim actReg As Integer = 8
             lbSoftwareData.Text = "Software"
@@ -574,6 +575,7 @@ Partial Public Class FTPRG
             Console.WriteLine("Das File konnte nicht gelesen werden:")
             Console.WriteLine(ex.Message)
             FileReadError = True
+            If FileStreamReader IsNot Nothing Then FileStreamReader.Close()
         End Try
     End Sub
 
