@@ -748,6 +748,7 @@ Partial Public Class FTPRG
 #Region "Save"
 
     Private Sub btSaveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSaveFile.Click
+        Dim FileStreamWriter As IO.StreamWriter = Nothing
         Try
             Lock_Keys()
             ' The proposed name uses the first and last rows of the data buffer. Registers 010
@@ -764,7 +765,7 @@ Partial Public Class FTPRG
             SaveFileDialog1.Filter = "FT Register Data Files (*.txt)|*.txt"
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim FilePath As String = SaveFileDialog1.FileName
-                Dim FileStreamWriter As New IO.StreamWriter(FilePath, False, System.Text.Encoding.Default)
+                FileStreamWriter = New IO.StreamWriter(FilePath, False, System.Text.Encoding.Default)
                 ' Each header must stay on one line, or the file reader would see extra lines.
                 FileStreamWriter.WriteLine(lbSoftwareData.Text.TrimEnd(Chr(13), Chr(10)))
                 FileStreamWriter.WriteLine(lbVersionData.Text.TrimEnd(Chr(13), Chr(10)))
@@ -782,6 +783,7 @@ Partial Public Class FTPRG
             End If
             Release_Keys()
         Catch ex As System.Exception
+            If FileStreamWriter IsNot Nothing Then FileStreamWriter.Close()
             Release_Keys()
         End Try
     End Sub
