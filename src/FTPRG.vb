@@ -68,9 +68,9 @@ Partial Public Class FTPRG
     Private Sub FTPRG_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         Try
             EndFlag = True
-            RegHCU.set_RegSettings(Me.Name & "Left", "", CStr(Me.Left))
-            RegHCU.set_RegSettings(Me.Name & "Top", "", CStr(Me.Top))
-            RegHCU.set_RegPresetSettings("WorkFilePath", AppPath, WorkFilePath)
+            RegHCU.RegSettings(Me.Name & "Left", "") = CStr(Me.Left)
+            RegHCU.RegSettings(Me.Name & "Top", "") = CStr(Me.Top)
+            RegHCU.RegPresetSettings("WorkFilePath", AppPath) = WorkFilePath
             If SerialPort1.IsOpen Then
                 SerialPort1.Close()
             End If

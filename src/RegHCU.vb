@@ -23,28 +23,26 @@ Module RegHCU
         End Using
     End Sub
 
-    Public Function RegSettings(ByVal ValueName As String, ByVal DefaultValue As String) As String
-        Return ReadValue(AppKey, ValueName, DefaultValue)
-    End Function
-
-    Public Sub set_RegSettings(ByVal ValueName As String, ByVal DefaultValue As String, ByVal Value As String)
-        WriteValue(AppKey, ValueName, Value)
-    End Sub
+    Public Property RegSettings(ByVal ValueName As String, ByVal DefaultValue As String) As String
+        Get
+            Return ReadValue(AppKey, ValueName, DefaultValue)
+        End Get
+        Set(ByVal Value As String)
+            WriteValue(AppKey, ValueName, Value)
+        End Set
+    End Property
 
     ''' <summary>
     ''' A value of the current preset, MyPreset.
     ''' </summary>
-    Public Function RegPresetSettings(ByVal ValueName As String, ByVal DefaultValue As String) As String
-        Return ReadValue(PresetsKey & "\" & MyPreset, ValueName, DefaultValue)
-    End Function
-
-    Public Function get_RegPresetSettings(ByVal ValueName As String, ByVal DefaultValue As String) As String
-        Return RegPresetSettings(ValueName, DefaultValue)
-    End Function
-
-    Public Sub set_RegPresetSettings(ByVal ValueName As String, ByVal DefaultValue As String, ByVal Value As String)
-        WriteValue(PresetsKey & "\" & MyPreset, ValueName, Value)
-    End Sub
+    Public Property RegPresetSettings(ByVal ValueName As String, ByVal DefaultValue As String) As String
+        Get
+            Return ReadValue(PresetsKey & "\" & MyPreset, ValueName, DefaultValue)
+        End Get
+        Set(ByVal Value As String)
+            WriteValue(PresetsKey & "\" & MyPreset, ValueName, Value)
+        End Set
+    End Property
 
     ''' <summary>
     ''' The stored left edge of the named window, stored as FormName & "Left".

@@ -228,10 +228,10 @@ Public Class Settings
     ''' </summary>
     Private Sub SaveSettings(ByVal Preset As String, ByVal NewKey As Boolean)
         Try
-            ' The preset is recorded and created before any set_RegPresetSettings call, since
+            ' The preset is recorded and created before any RegPresetSettings write, since
             ' those calls take no preset name. Init_cbPresets then lists it in all three preset
             ' boxes.
-            RegHCU.set_RegSettings("Preset", "Default Preset", Preset)
+            RegHCU.RegSettings("Preset", "Default Preset") = Preset
             RegHCU.New_Preset(Preset)
 
             Init_cbPresets()
@@ -243,47 +243,47 @@ Public Class Settings
             Delay_ReadRegister = GetIntValue(tbDelayRead.Text, 25, 50)
             tbDelayRead.Text = Format(Delay_ReadRegister, "0000")
 
-            RegHCU.set_RegPresetSettings("DelayReadRegister", "0050", tbDelayRead.Text)
+            RegHCU.RegPresetSettings("DelayReadRegister", "0050") = tbDelayRead.Text
 
             Delay_WriteRegister = GetIntValue(tbDelayWrite.Text, 25, 50)
             tbDelayWrite.Text = Format(Delay_WriteRegister, "0000")
 
-            RegHCU.set_RegPresetSettings("DelayWriteRegister", "0050", tbDelayWrite.Text)
+            RegHCU.RegPresetSettings("DelayWriteRegister", "0050") = tbDelayWrite.Text
 
             Delay_InitMonitor = GetIntValue(tbDelayMonitor.Text, 1000, 1100)
             tbDelayMonitor.Text = Format(Delay_InitMonitor, "0000")
 
-            RegHCU.set_RegPresetSettings("DelayInitMonitor", "1100", tbDelayMonitor.Text)
+            RegHCU.RegPresetSettings("DelayInitMonitor", "1100") = tbDelayMonitor.Text
 
             ' Format(CInt(...), "000") pads to three digits, so "7" is stored as "007", matching
             ' the list entries built in Init_Settings_Data.
-            RegHCU.set_RegPresetSettings("cbReadStart", "000", Format(CInt(cbReadStart.Text), "000"))
-            RegHCU.set_RegPresetSettings("cbReadEnd", "999", Format(CInt(cbReadEnd.Text), "000"))
-            RegHCU.set_RegPresetSettings("cbWriteStart", "000", Format(CInt(cbWriteStart.Text), "000"))
-            RegHCU.set_RegPresetSettings("cbWriteEnd", "999", Format(CInt(cbWriteEnd.Text), "000"))
+            RegHCU.RegPresetSettings("cbReadStart", "000") = Format(CInt(cbReadStart.Text), "000")
+            RegHCU.RegPresetSettings("cbReadEnd", "999") = Format(CInt(cbReadEnd.Text), "000")
+            RegHCU.RegPresetSettings("cbWriteStart", "000") = Format(CInt(cbWriteStart.Text), "000")
+            RegHCU.RegPresetSettings("cbWriteEnd", "999") = Format(CInt(cbWriteEnd.Text), "000")
 
             ' A blank lock box means no locked register and is stored as an empty string; CInt
             ' would throw on it.
             If cbLockReg1.Text <> "" Then
-                RegHCU.set_RegPresetSettings("cbLockReg1", "", Format(CInt(cbLockReg1.Text), "000"))
+                RegHCU.RegPresetSettings("cbLockReg1", "") = Format(CInt(cbLockReg1.Text), "000")
             Else
-                RegHCU.set_RegPresetSettings("cbLockReg1", "", "")
+                RegHCU.RegPresetSettings("cbLockReg1", "") = ""
             End If
             If cbLockReg2.Text <> "" Then
-                RegHCU.set_RegPresetSettings("cbLockReg2", "", Format(CInt(cbLockReg2.Text), "000"))
+                RegHCU.RegPresetSettings("cbLockReg2", "") = Format(CInt(cbLockReg2.Text), "000")
             Else
-                RegHCU.set_RegPresetSettings("cbLockReg2", "", "")
+                RegHCU.RegPresetSettings("cbLockReg2", "") = ""
             End If
 
             ' Values are read back from the registry so the variables, this dialog and the FTPRG
             ' range boxes all show exactly what was stored.
-            MyReadStart = RegHCU.get_RegPresetSettings("cbReadStart", "000")
-            MyReadEnd = RegHCU.get_RegPresetSettings("cbReadEnd", "999")
-            MyWriteStart = RegHCU.get_RegPresetSettings("cbWriteStart", "000")
-            MyWriteEnd = RegHCU.get_RegPresetSettings("cbWriteEnd", "999")
+            MyReadStart = RegHCU.RegPresetSettings("cbReadStart", "000")
+            MyReadEnd = RegHCU.RegPresetSettings("cbReadEnd", "999")
+            MyWriteStart = RegHCU.RegPresetSettings("cbWriteStart", "000")
+            MyWriteEnd = RegHCU.RegPresetSettings("cbWriteEnd", "999")
 
-            MyLockReg1 = RegHCU.get_RegPresetSettings("cbLockReg1", "")
-            MyLockReg2 = RegHCU.get_RegPresetSettings("cbLockReg2", "")
+            MyLockReg1 = RegHCU.RegPresetSettings("cbLockReg1", "")
+            MyLockReg2 = RegHCU.RegPresetSettings("cbLockReg2", "")
 
             cbReadStart.Text = MyReadStart
             cbReadEnd.Text = MyReadEnd
@@ -304,7 +304,7 @@ Public Class Settings
             ' The line-end choice is saved and applied before the port check, so it is kept even
             ' when the COM values are rolled back.
             MyEndOfLineTxChar = cbEOL.Text
-            RegHCU.set_RegPresetSettings("cbEndOfLineTxChar", "<CR>", MyEndOfLineTxChar)
+            RegHCU.RegPresetSettings("cbEndOfLineTxChar", "<CR>") = MyEndOfLineTxChar
 
             ' EolTxChar is derived only after MyEndOfLineTxChar holds the new choice.
             EolTxChar = SetEolTxChar()
@@ -315,21 +315,21 @@ Public Class Settings
             ' to the preset only when ComPortSettings comes back True, so a rejected combination
             ' is never stored and the last stored one is reloaded instead.
             If ComPortSettings = True Then
-                RegHCU.set_RegPresetSettings("ComPort", "COM1", MyComPort)
-                RegHCU.set_RegPresetSettings("ComSpeed", "9600", MyComSpeed)
-                RegHCU.set_RegPresetSettings("ComBits", "8", MyComBits)
-                RegHCU.set_RegPresetSettings("ComStop", "1", MyComStop)
-                RegHCU.set_RegPresetSettings("ComParity", "None", MyComParity)
-                RegHCU.set_RegPresetSettings("ComFlow", "None", MyComFlow)
+                RegHCU.RegPresetSettings("ComPort", "COM1") = MyComPort
+                RegHCU.RegPresetSettings("ComSpeed", "9600") = MyComSpeed
+                RegHCU.RegPresetSettings("ComBits", "8") = MyComBits
+                RegHCU.RegPresetSettings("ComStop", "1") = MyComStop
+                RegHCU.RegPresetSettings("ComParity", "None") = MyComParity
+                RegHCU.RegPresetSettings("ComFlow", "None") = MyComFlow
             Else
                 MsgBox("Reset COM Port to previous settings", MsgBoxStyle.Exclamation, " COM Port Data Error ")
                 'init to previous settings
-                MyComPort = RegHCU.get_RegPresetSettings("ComPort", "COM1")
-                MyComSpeed = RegHCU.get_RegPresetSettings("ComSpeed", "9600")
-                MyComBits = RegHCU.get_RegPresetSettings("ComBits", "8")
-                MyComStop = RegHCU.get_RegPresetSettings("ComStop", "1")
-                MyComParity = RegHCU.get_RegPresetSettings("ComParity", "None")
-                MyComFlow = RegHCU.get_RegPresetSettings("ComFlow", "None")
+                MyComPort = RegHCU.RegPresetSettings("ComPort", "COM1")
+                MyComSpeed = RegHCU.RegPresetSettings("ComSpeed", "9600")
+                MyComBits = RegHCU.RegPresetSettings("ComBits", "8")
+                MyComStop = RegHCU.RegPresetSettings("ComStop", "1")
+                MyComParity = RegHCU.RegPresetSettings("ComParity", "None")
+                MyComFlow = RegHCU.RegPresetSettings("ComFlow", "None")
 
                 cbComPort.Text = MyComPort
                 cbComSpeed.Text = MyComSpeed
@@ -345,12 +345,12 @@ Public Class Settings
             ' above, the COM combo boxes keep the entered text.
             MsgBox("Reset COM Port to previous settings", MsgBoxStyle.Exclamation, " COM Port Data Error ")
             'init to previous settings
-            MyComPort = RegHCU.get_RegPresetSettings("ComPort", "COM1")
-            MyComSpeed = RegHCU.get_RegPresetSettings("ComSpeed", "9600")
-            MyComBits = RegHCU.get_RegPresetSettings("ComBits", "8")
-            MyComStop = RegHCU.get_RegPresetSettings("ComStop", "1")
-            MyComParity = RegHCU.get_RegPresetSettings("ComParity", "None")
-            MyComFlow = RegHCU.get_RegPresetSettings("ComFlow", "None")
+            MyComPort = RegHCU.RegPresetSettings("ComPort", "COM1")
+            MyComSpeed = RegHCU.RegPresetSettings("ComSpeed", "9600")
+            MyComBits = RegHCU.RegPresetSettings("ComBits", "8")
+            MyComStop = RegHCU.RegPresetSettings("ComStop", "1")
+            MyComParity = RegHCU.RegPresetSettings("ComParity", "None")
+            MyComFlow = RegHCU.RegPresetSettings("ComFlow", "None")
 
             FTPRG.InitSerialPort1()
         End Try
@@ -576,7 +576,7 @@ Public Class Settings
         End If
         ' The chosen preset is recorded in the registry before FTPRG.Init_Settings and
         ' Init_Settings_Data run.
-        RegHCU.set_RegSettings("Preset", "Default Preset", MyPreset)
+        RegHCU.RegSettings("Preset", "Default Preset") = MyPreset
 
         FTPRG.Init_Settings()
         Init_Settings_Data()
@@ -632,7 +632,7 @@ Public Class Settings
                     If MyPreset = "" Then
                         MyPreset = "Default Preset"
                     End If
-                    RegHCU.set_RegSettings("Preset", "Default Preset", MyPreset)
+                    RegHCU.RegSettings("Preset", "Default Preset") = MyPreset
 
                     RegHCU.New_Preset(MyPreset)
 
