@@ -600,10 +600,10 @@ Public Class Settings
                     MyPreset = "Default Preset"
                     SaveSettings(MyPreset, False)
                 Else
-                    If AnzPresets < 50 Then
+                    If AnzPresets < MaxPresets Then
                         SaveSettings(MyPreset, True)
                     Else
-                        MessageBox.Show("Maximal limit of " & 50.ToString & " Presets reached  " & vbNewLine & "Presets not saved", "  Preset number overflow  ", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
+                        MessageBox.Show("Maximal limit of " & MaxPresets.ToString & " Presets reached  " & vbNewLine & "Presets not saved", "  Preset number overflow  ", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                         ' Exit Sub skips the refresh below, so a name added to cbSavePreset by
                         ' CheckEnterPresetItem stays listed until the next Init_cbPresets.
                         Exit Sub
