@@ -335,7 +335,7 @@ Partial Public Class FTPRG
         Try
             If SerialPort1.IsOpen Then
                 Dim indexCR As Integer
-                Dim indexDot As Integer
+                Dim indexSoftware As Integer
                 Dim indexSpace As Integer
                 Dim ReturnValue As String = ""
                 Dim SoftFlag As Boolean = False
@@ -380,8 +380,8 @@ Partial Public Class FTPRG
                     ' matched the Software pattern. The version is the 8 characters starting
                     ' at the space before "v", and the date is whatever follows the last
                     ' space.
-                    indexDot = InStr(ReturnValue, "Software:")
-                    If indexDot > 0 Then
+                    indexSoftware = InStr(ReturnValue, "Software:")
+                    If indexSoftware > 0 Then
                         If Not SoftFlag Then
                             SoftFlag = True
                             ' ToLower is used only to find " v" regardless of case. The index
@@ -389,7 +389,7 @@ Partial Public Class FTPRG
                             indexSpace = InStr(ReturnValue.ToLower, " v")
                             If indexSpace > 0 Then
                                 lbVersionFT.Text = "Version : " & Mid(ReturnValue, indexSpace, 8).Trim
-                                lbSoftwareFT.Text = "Software: " & Mid(ReturnValue, indexDot + 11, indexSpace - 13).Trim
+                                lbSoftwareFT.Text = "Software: " & Mid(ReturnValue, indexSoftware + 11, indexSpace - 13).Trim
                                 indexSpace = InStrRev(ReturnValue, " ")
                                 If indexSpace > 0 Then
                                     lbSWDatumFT.Text = "SW-Datum: " & Mid(ReturnValue, indexSpace + 1).Trim
@@ -518,9 +518,9 @@ Partial Public Class FTPRG
                 Dim FilePath As String = OpenFileDialog1.FileName
                 ReadFileStreamToArray(FilePath)
                 ' Remember the folder of the chosen file so the next save proposes it.
-                Dim indexBSL As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
-                If indexBSL > 0 Then
-                    WorkFilePath = LStr(FilePath, indexBSL - 1)
+                Dim indexSeparator As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
+                If indexSeparator > 0 Then
+                    WorkFilePath = LStr(FilePath, indexSeparator - 1)
                 End If
             End If
             Release_Keys()
@@ -534,7 +534,7 @@ Partial Public Class FTPRG
         Try
             FileStreamReader = New IO.StreamReader(FileName, System.Text.Encoding.Default, False)
             Dim ReadText As String
-            Dim actReg As Integer = 8
+            Dim ValueLength As Integer = 8
             lbSoftwareData.Text = "Software"
             lbVersionData.Text = "Version"
             lbSWDatumData.Text = "SW-Datum"
@@ -547,9 +547,9 @@ Partial Public Class FTPRG
                     ' The value is everything after the 14-character prefix "Register NNN: ".
                     ' For "Register 012: 00FF" (18 characters) the value length is 4, giving
                     ' "00FF".
-                    actReg = Len(ReadText) - 14
+                    ValueLength = Len(ReadText) - 14
                     DataGridViewDataBuffer.Rows.Item(RowData).Cells(0).Value = Mid(ReadText, 10, 3)
-                    DataGridViewDataBuffer.Rows.Item(RowData).Cells(1).Value = Mid(ReadText, 15, actReg)
+                    DataGridViewDataBuffer.Rows.Item(RowData).Cells(1).Value = Mid(ReadText, 15, ValueLength)
                     DataGridViewDataBuffer.Rows.Item(RowData).Cells(1).Style.BackColor = Color.FromKnownColor(KnownColor.HighlightText)
                     RowData += 1
                 Else
@@ -776,9 +776,9 @@ Partial Public Class FTPRG
                     FileStreamWriter.WriteLine("Register " & Format(CInt(DataGridViewDataBuffer.Rows.Item(index).Cells(0).Value), "000") & ": " & DataGridViewDataBuffer.Rows.Item(index).Cells(1).Value.ToString)
                 Next
                 FileStreamWriter.Close()
-                Dim indexBSL As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
-                If indexBSL > 0 Then
-                    WorkFilePath = LStr(FilePath, indexBSL - 1)
+                Dim indexSeparator As Integer = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
+                If indexSeparator > 0 Then
+                    WorkFilePath = LStr(FilePath, indexSeparator - 1)
                 End If
             End If
             Release_Keys()
